@@ -26,8 +26,10 @@ Public Class Form
     Private Sub FormFolder_指定_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
     Private Sub FormFolderSelect_FormClosed(ByVal sender As Object, ByVal e _
-                                     As System.Windows.Forms.FormClosedEventArgs)
+                                     As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Timer1.Stop()
+        ' Any close but OKclose, such as Esc or the close box, puts the starting path back.
+        If Me.DialogResult <> Windows.Forms.DialogResult.OK Then ButtonCancel_Click(sender, e)
     End Sub
     '全体のキー処理
     Private Sub FormFolder_指定_KeyDown(ByVal sender As Object, ByVal e _
@@ -113,8 +115,9 @@ Public Class Form
             Dim dir() As String
             Try
                 ' The trailing "\" makes a bare drive like "C:" mean its root rather than that
-                ' drive's current directory.
-                dir = IO.Directory.GetDirectories(SelectedPath & "\")
+                ' drive's current directory. A root's own separator, as in "/", is trimmed first so
+                ' that the root is not read as a UNC path "/\".
+                dir = IO.Directory.GetDirectories(SelectedPath.TrimEnd("\"c, "/"c) & "\")
                 Dim i As Integer = 0
                 With Me.ListBoxフォルダ
                     Dim fnt As System.Drawing.Font = .Font
