@@ -182,7 +182,7 @@ Public Class Form1
 
 
         If Not Directory.Exists(dir基本path) Then Exit Sub
-
+        FileSystemWatch()
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -260,7 +260,7 @@ Public Class Form1
         Dim 領域名, htm手本 As String
 
 
-        htm = TextRead(path)
+        htm = TextRead(path, ComboBox_charset.Text)
         With ListBox領域名
             'windowsにファイル名の_ではじまるnameがあると参照できない
             For i = 0 To .Items.Count - 1
@@ -396,7 +396,7 @@ Public Class Form1
 
     Private Sub Button対象フォルダ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button対象フォルダ.Click
         If Directory.Exists(TextBox対象フォルダ.Text) Then
-            System.Diagnostics.Process.Start(TextBox対象フォルダ.Text)
+            ProcessStart(TextBox対象フォルダ.Text)
         End If
     End Sub
 
