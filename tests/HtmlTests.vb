@@ -93,6 +93,8 @@ Public Class HtmlTests
             f.Button対象フォルダ.PerformClick()
             f.Help.PerformClick()
             f.Button転写実行.PerformClick()
+            ' A click on the list's blank space, with nothing selected, opens nothing.
+            Raise(f.ListBoxMsg, "OnClick", EventArgs.Empty)
             f.ListBoxMsg.SelectedIndex = 0
             Raise(f.ListBoxMsg, "OnClick", EventArgs.Empty)
             Dim help As String = Path.Combine(Path.GetDirectoryName(GetType(Html部分転写.Form1).Assembly.Location), "help.html")

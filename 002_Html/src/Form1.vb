@@ -359,6 +359,7 @@ Public Class Form1
         'ブラウザ起動
         Dim path As String
 
+        If ListBoxMsg.SelectedItem Is Nothing Then Exit Sub
         path = 絶対化(ListBoxMsg.SelectedItem)
         ProcessStart(path)
 
