@@ -62,7 +62,10 @@ Public Class HtmlTests
 
     <Fact>
     Public Sub APageWrittenIntoTheFolderShowsInTheTemplateList()
-        Using f As Html部分転写.Form1 = Open(Page("tpl.html"))
+        Page("tpl.html")
+        ' A folder text that ends with a separator, as a drive root's does, still gives whole names.
+        Using f As Html部分転写.Form1 = Open(dir & Path.DirectorySeparatorChar)
+            Assert.Equal("tpl.html", f.ComboBox手本ファイル.Text)
             Page("new.html")
             Assert.True(Eventually(Function() f.ComboBox手本ファイル.Items.Contains("new.html")))
         End Using

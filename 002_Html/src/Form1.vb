@@ -212,13 +212,13 @@ Public Class Form1
 
 
     ''' <summary>
-    ''' Assumes the path starts with the folder text and that text has no trailing separator.
-    ''' Example: folder "C:\site" is 7 characters, so "C:\site\a.html" gives Mid from 9, which is
-    ''' "a.html".
+    ''' Assumes the path starts with the folder text. A trailing separator, as a root like "C:\" has,
+    ''' is not counted. Example: folder "C:\site" is 7 characters, so "C:\site\a.html" gives Mid
+    ''' from 9, which is "a.html".
     ''' </summary>
     Private Function Path相対化(ByVal path As String) As String
         Dim ichi As Integer
-        ichi = Len(TextBox対象フォルダ.Text)
+        ichi = Len(TextBox対象フォルダ.Text.TrimEnd("\"c, "/"c))
         Return Mid(path, ichi + 2)
 
     End Function
