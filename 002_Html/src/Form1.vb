@@ -53,6 +53,8 @@ Public Class Form1
     Private Sub Form1_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 
         My.Settings.手本ファイル = ComboBox手本ファイル.Text
+        ' Under Mono, a setting never set since its default is saved empty, so the charset is set too.
+        My.Settings.charset = ComboBox_charset.Text
 
     End Sub
 
