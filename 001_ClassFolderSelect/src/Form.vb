@@ -283,6 +283,7 @@ Public Class Form
                 Me.リストフォルダ()
             End If
         End With
+        f.Dispose()
         Me.Opacity = 1
         Me.Focus()
     End Sub
@@ -324,10 +325,10 @@ Public Class Form
             Dim p As Point = Cursor.Position
             p -= Me.PointToScreen(.Location)
             ' Row under the cursor. With Y = 50 and ItemHeight 23, Int gives 2, so the row is
-            ' TopIndex + 2. A cursor above the list gives a negative index, which becomes -1.
+            ' TopIndex + 2. A cursor above the list gives -1, even when the list is scrolled.
             Dim ix As Integer = .TopIndex + Int(p.Y / .ItemHeight)
             If ix < 0 Or ix >= .Items.Count Then ix = -1
-            If p.X < 0 Or p.X > .Width Then ix = -1
+            If p.X < 0 Or p.X > .Width Or p.Y < 0 Then ix = -1
             .SelectedIndex = ix 'MAX= .Items.Count - 1
         End With
     End Sub
