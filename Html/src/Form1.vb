@@ -63,7 +63,7 @@ Public Class Form1
 
         If IsHtmlFile(path) Then
             If File.Exists(path) Then
-                'TextBox基本フォルダは呼応して変更される
+                'TextBox対象フォルダは呼応して変更される
                 TextBox対象フォルダ.Text = IO.Path.GetDirectoryName(path)
                 手本ファイルlistUp()
                 ComboBox手本ファイル.Text = IO.Path.GetFileName(path)
@@ -159,14 +159,14 @@ Public Class Form1
 
     End Sub
 
-    Private Sub TextBox基本フォルダ_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox対象フォルダ.DragDrop
+    Private Sub TextBox対象フォルダ_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox対象フォルダ.DragDrop
         'コントロール内部にドロップされた時に実行される
         TextBox対象フォルダ.Text = DragDropGetPath(e)
         手本ファイルlistUp()
 
     End Sub
 
-    Private Sub TextBox基本フォルダ_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox対象フォルダ.DragEnter
+    Private Sub TextBox対象フォルダ_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox対象フォルダ.DragEnter
         'コントロール内にドラッグされた時に実行される
         DragEnterSub(e)
 
@@ -229,7 +229,7 @@ Public Class Form1
     ''' Reloads the template first, so the regions match the file as it is now on disk. The template
     ''' itself is skipped by exact path comparison.
     ''' </summary>
-    Private Sub Button同期実行_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button転写実行.Click
+    Private Sub Button転写実行_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button転写実行.Click
         Dim paths() As String
         Dim path As String
 
@@ -368,7 +368,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button手本ファイル.Click
+    Private Sub Button手本ファイル_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button手本ファイル.Click
         'ブラウザ起動
         Dim path As String
 
@@ -388,7 +388,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub TextBox基本フォルダ_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox対象フォルダ.TextChanged
+    Private Sub TextBox対象フォルダ_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox対象フォルダ.TextChanged
 
         If TextBox対象フォルダ.Focused Then
             ' Only typing by the user starts the timer. Code that sets the text lists the files
