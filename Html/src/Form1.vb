@@ -14,17 +14,14 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
 
-        Dim nowFolder As String
-        nowFolder = IO.Directory.GetCurrentDirectory
-
         'コマンドラインからのファイル+フォルダ読み込み
-        For Each path2 In My.Application.CommandLineArgs
-            If path2.ToLower.IndexOf("charset=") = 0 Then
-                ComboBox_charset.Text = path2.Substring(Len("charset="))
-            ElseIf path2.ToUpper = "/S" Then
+        For Each arg In My.Application.CommandLineArgs
+            If arg.ToLower.IndexOf("charset=") = 0 Then
+                ComboBox_charset.Text = arg.Substring(Len("charset="))
+            ElseIf arg.ToUpper = "/S" Then
                 CheckBoxサブフォルダも対象.Checked = True
             Else
-                PathSet(path2)
+                PathSet(arg)
             End If
         Next
 
