@@ -118,7 +118,7 @@ Public Class Form
                 ' drive's current directory. A root's own separator, as in "/", is trimmed first so
                 ' that the root is not read as a UNC path "/\".
                 dir = IO.Directory.GetDirectories(SelectedPath.TrimEnd("\"c, "/"c) & "\")
-                Dim i As Integer = 0
+                Dim ウィンドウ幅 As Integer = 0
                 With Me.ListBoxフォルダ
                     Dim fnt As System.Drawing.Font = .Font
                     .Items.Clear()
@@ -127,11 +127,11 @@ Public Class Form
                     For Each itemName As String In dir
                         ' Hidden folders are not listed.
                         If IsOkFolder(itemName) = False Then Continue For
-                        Dim itemName2 As String = System.IO.Path.GetFileName(itemName)
+                        Dim folderName As String = System.IO.Path.GetFileName(itemName)
                         ' The trailing space adds a little padding to each measured width.
-                        itemW = TextRenderer.MeasureText(itemName2 & " ", fnt).Width
-                        i = Math.Max(itemW, i)
-                        .Items.Add(itemName2)
+                        itemW = TextRenderer.MeasureText(folderName & " ", fnt).Width
+                        ウィンドウ幅 = Math.Max(itemW, ウィンドウ幅)
+                        .Items.Add(folderName)
                     Next
 
                     Dim Items数 As Integer = .Items.Count
@@ -141,7 +141,7 @@ Public Class Form
                     If Items数 = MaxDisplayItem Then
                         ' Once the count is capped at MaxDisplayItem the list may scroll, so room
                         ' for the scrollbar is reserved.
-                        i = i + SystemInformation.VerticalScrollBarWidth
+                        ウィンドウ幅 = ウィンドウ幅 + SystemInformation.VerticalScrollBarWidth
                     End If
                     Control最大高さ = 0
                     If Items数 > 0 Then
@@ -158,9 +158,9 @@ Public Class Form
                     If title = "" Then title = SelectedPath
                     Me.Text = title
                     '最低幅
-                    i = Math.Max(i, 最低必要ウィンドウ幅(title))
-                    i = Math.Max(i, 190)
-                    Me.Size = New Size(i, ウィンドウ高さ) + Client差
+                    ウィンドウ幅 = Math.Max(ウィンドウ幅, 最低必要ウィンドウ幅(title))
+                    ウィンドウ幅 = Math.Max(ウィンドウ幅, 190)
+                    Me.Size = New Size(ウィンドウ幅, ウィンドウ高さ) + Client差
 
                     '更新系
                     Me.TextControl.Text = SelectedPath
