@@ -179,8 +179,8 @@ Public Class Form
         Dim fnt As System.Drawing.Font = System.Drawing.SystemFonts.CaptionFont
         Dim CaptionW As Integer = TextRenderer.MeasureText(tite, fnt).Width
         Dim CaptionBotton As Size = System.Windows.Forms.SystemInformation.CaptionButtonSize
-        ' Caption text plus two caption-button widths, so the title is not cut off. 315 then sets
-        ' a floor of 190.
+        ' Caption text plus two caption-button widths, so the title is not cut off, and at least
+        ' 152. リストフォルダ then sets a floor of 190.
         Dim w As Integer = CaptionW + CaptionBotton.Width * 2
         w = Math.Max(152, w)
         Return w
